@@ -33,7 +33,7 @@ Public Class Form1
         Try
             BuddyCharacter.Speak(TextBox1.Text)
         Catch ex As Exception
-
+            MsgBox(ex.ToString)
         End Try
     End Sub
 
@@ -46,6 +46,7 @@ Public Class Form1
     End Sub
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
+        If BuddyCharacter Is Nothing Then Exit Sub
         icounter = icounter + 1
 
         Select Case icounter

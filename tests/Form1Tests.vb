@@ -61,6 +61,25 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
+    Public Sub IdleTicksWithoutTheCharacterFileSayNothing()
+        Dim character As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Buddy.acf")
+        ' Closes the message box that tells of the failed load, so the test goes on.
+        Dim closer As New Timer With {.Interval = 100, .Enabled = True}
+        AddHandler closer.Tick, Sub()
+                                    For Each open As Form In Application.OpenForms.Cast(Of Form).ToList
+                                        If Not TypeOf open Is Buddy.Form1 Then open.Close()
+                                    Next
+                                End Sub
+        File.Move(character, character & ".away")
+        Try
+            Assert.Empty(Run(Sub(f) Tick(f)))
+        Finally
+            File.Move(character & ".away", character)
+            closer.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub TypingTurnsTheTimerOnAgain()
         Dim enabled As Boolean = False
         Run(Sub(f)
