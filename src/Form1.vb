@@ -14,7 +14,7 @@ Public Class Form1
             sChar = sPath + "\Buddy.acf"
             AxAgent1.Characters.Load("CharacterID", sChar)
             BuddyCharacter = AxAgent1.Characters.Item("CharacterID")
-            BuddyCharacter.languageid = 1033
+            BuddyCharacter.LanguageID = 1033
             BuddyCharacter.Show()
             BuddyCharacter.MoveTo(150, 150)
 
